@@ -1,0 +1,33 @@
+''' <summary>
+''' Answers the modal windows that the program opens while a test runs. Each window's text (a
+''' message box's message, else its title) is kept, and the next answer closes it: a
+''' DialogResult, or an Action(Of Form) that works the window itself. With no answer left, OK.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Texts As New List(Of String)
+    Private ReadOnly answers As Queue(Of Object)
+    Private WithEvents ticker As New Timer With {.Interval = 20}
+
+    Public Sub New(ParamArray answers() As Object)
+        Me.answers = New Queue(Of Object)(answers)
+        ticker.Start()
+    End Sub
+
+    Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible Then
+                Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Texts.Add(If(message Is Nothing, f.Text, CStr(message.GetValue(f))))
+                Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+                If TypeOf answer Is DialogResult Then f.DialogResult = answer Else CType(answer, Action(Of Form))(f)
+                Return
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ticker.Dispose()
+    End Sub
+End Class
