@@ -428,7 +428,7 @@ Public Class DataSet1
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Private Sub InitClass()
-            Me.columnkeyid = New Global.System.Data.DataColumn("keyid", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnkeyid = New Global.System.Data.DataColumn("keyid", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnkeyid)
             Me.columnkeyname = New Global.System.Data.DataColumn("keyname", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnkeyname)

@@ -463,7 +463,7 @@ Public Class Form1
                 strtemp = System.IO.File.ReadAllText(basepath & "KEYs-lightson.SET")
                 strtemp = strtemp.Trim
                 strtemp = strtemp.Replace("""", "")
-                cbox_key_main.SelectedValue = strtemp
+                cbox_key_main.SelectedValue = CInt(strtemp)
             Else
                 cbox_key_main.SelectedValue = 123
             End If
@@ -471,7 +471,7 @@ Public Class Form1
                 strtemp = System.IO.File.ReadAllText(basepath & "KEYs-menu.SET")
                 strtemp = strtemp.Trim
                 strtemp = strtemp.Replace("""", "")
-                cbox_key_menu.SelectedValue = strtemp
+                cbox_key_menu.SelectedValue = CInt(strtemp)
             Else
                 cbox_key_menu.SelectedValue = 122
             End If
@@ -479,7 +479,7 @@ Public Class Form1
                 strtemp = System.IO.File.ReadAllText(basepath & "KEYs-lightsoff.SET")
                 strtemp = strtemp.Trim
                 strtemp = strtemp.Replace("""", "")
-                cbox_key_off.SelectedValue = strtemp
+                cbox_key_off.SelectedValue = CInt(strtemp)
             Else
                 cbox_key_off.SelectedValue = 121
             End If
@@ -487,7 +487,7 @@ Public Class Form1
                 strtemp = System.IO.File.ReadAllText(basepath & "KEYs-indleft.SET")
                 strtemp = strtemp.Trim
                 strtemp = strtemp.Replace("""", "")
-                cbox_key_left.SelectedValue = strtemp
+                cbox_key_left.SelectedValue = CInt(strtemp)
             Else
                 cbox_key_left.SelectedValue = 189
             End If
@@ -495,7 +495,7 @@ Public Class Form1
                 strtemp = System.IO.File.ReadAllText(basepath & "KEYs-indright.SET")
                 strtemp = strtemp.Trim
                 strtemp = strtemp.Replace("""", "")
-                cbox_key_right.SelectedValue = strtemp
+                cbox_key_right.SelectedValue = CInt(strtemp)
             Else
                 cbox_key_right.SelectedValue = 187
             End If
