@@ -393,14 +393,14 @@ Public Class Form1
         If Not (val_tmp = 0) Then
             cbox_key_activate.SelectedValue = val_tmp
         Else
-            cbox_key_activate.SelectedValue = 0
+            cbox_key_activate.SelectedValue = 219
         End If
 
         val_tmp = config.Get("siren_tone")
         If Not (val_tmp = 0) Then
             cbox_key_tone.SelectedValue = val_tmp
         Else
-            cbox_key_tone.SelectedValue = 0
+            cbox_key_tone.SelectedValue = 221
         End If
         ' Only slots 1 to 3 of custname are used. An empty or missing name falls back to the
         ' default label.
@@ -1017,6 +1017,7 @@ Public Class Form1
     ''' into the RGB fields that are saved.
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbox_sflash_left.SelectedIndexChanged
+        If (Not (cbox_sflash_right.SelectedIndex = 0)) And (Not (cbox_sflash_left.SelectedIndex = 0)) Then cbox_sflash_type.Enabled = True Else cbox_sflash_type.Enabled = False
         If set_loading = 0 Then
             If cbox_sflash_left.SelectedIndex = 1 Then ColorDialog1.Color = Color.Blue
             If cbox_sflash_left.SelectedIndex = 2 Then ColorDialog1.Color = Color.Red
