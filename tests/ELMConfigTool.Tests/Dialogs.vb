@@ -3,16 +3,21 @@
 ''' message box's message, else its title) is kept, and the next answer closes it: a
 ''' DialogResult, or an Action(Of Form) that works the window itself. With no answer left, OK.
 ''' </summary>
-Friend Class Dialogs
+Public Class Dialogs
     Implements IDisposable
 
     Public ReadOnly Texts As New List(Of String)
-    Private ReadOnly answers As Queue(Of Object)
+    Private ReadOnly answers As New Queue(Of Object)
     Private WithEvents ticker As New Timer With {.Interval = 20}
 
-    Public Sub New(ParamArray answers() As Object)
-        Me.answers = New Queue(Of Object)(answers)
+    Public Sub New()
         ticker.Start()
+    End Sub
+
+    Public Sub Answer(ParamArray answers() As Object)
+        For Each a In answers
+            Me.answers.Enqueue(a)
+        Next
     End Sub
 
     Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick

@@ -11,9 +11,7 @@ Public Class StartTests
     <Test>
     Public Sub WithoutTheRegistryValueSaysSo()
         Microsoft.Win32.Registry.LocalMachine.OpenSubKey(RegistryKey, True).DeleteValue("Exepath")
-        Using dialogs As New Dialogs()
-            Main()
-            Assert.That(dialogs.Texts, Has.Exactly(1).StartsWith("Unable to retieve GTA install path"))
-        End Using
+        Main()
+        Assert.That(Shown.Texts, Has.Exactly(1).StartsWith("Unable to retieve GTA install path"))
     End Sub
 End Class
