@@ -942,7 +942,7 @@ Public Class Form1
                             ' never destroys a previous file. A failure here only warns and the
                             ' install carries on.
                             If System.IO.File.Exists(txt_gtapath.Text & "\Text\american.gxt") Then System.IO.File.Move(txt_gtapath.Text & "\Text\american.gxt", getbackupfilename(txt_gtapath.Text & "\Text\american.gxt"))
-                            System.IO.File.Copy("bin\text\american.gxt", txt_gtapath.Text & "\text\american.gxt", True)
+                            System.IO.File.Copy("bin\text\american.gxt", txt_gtapath.Text & "\Text\american.gxt", True)
                         Catch ex As Exception
                             MsgBox("ERROR Over Writing text\american.gxt - YOU WILL SEE NO MENU TEXT IN GAME!" & vbCrLf & "To fix this click the ELM Support link and see the common issues page")
                         End Try

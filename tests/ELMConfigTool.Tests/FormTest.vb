@@ -9,6 +9,7 @@ Public MustInherit Class FormTest
     Protected Elm As String
     ''' <summary>Answers and keeps the modal windows that the program opens during the test.</summary>
     Protected Shown As Dialogs
+    Private previousExepath As Object
 
     <SetUp>
     Public Sub MakeGameFolder()
@@ -16,7 +17,10 @@ Public MustInherit Class FormTest
         Elm = Path.Combine(Game, "CLEO", "ELM")
         Directory.CreateDirectory(Path.Combine(Game, "Text"))
         File.WriteAllText(Path.Combine(Game, "gta_sa.exe"), "")
-        Microsoft.Win32.Registry.LocalMachine.CreateSubKey(RegistryKey).SetValue("Exepath", """" & Path.Combine(Game, "gta_sa.exe") & """")
+        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(RegistryKey)
+            previousExepath = key.GetValue("Exepath")
+            key.SetValue("Exepath", """" & Path.Combine(Game, "gta_sa.exe") & """")
+        End Using
         Environment.CurrentDirectory = TestContext.CurrentContext.TestDirectory
         Shown = New Dialogs()
     End Sub
@@ -26,6 +30,9 @@ Public MustInherit Class FormTest
         ELMConfigTool.My.MyProject.Forms.custdiag = Nothing
         ELMConfigTool.My.MyProject.Forms.Form1 = Nothing
         Shown.Dispose()
+        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(RegistryKey)
+            If previousExepath IsNot Nothing Then key.SetValue("Exepath", previousExepath)
+        End Using
         Directory.Delete(Game, True)
     End Sub
 
