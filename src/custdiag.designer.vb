@@ -140,13 +140,13 @@ Partial Class custdiag
         'TypeDataGridViewTextBoxColumn
         '
         Me.TypeDataGridViewTextBoxColumn.DataPropertyName = "type"
-        Me.TypeDataGridViewTextBoxColumn.DataSource = Me.DataSet1
-        Me.TypeDataGridViewTextBoxColumn.DisplayMember = "lighttypes.name"
+        Me.TypeDataGridViewTextBoxColumn.DataSource = Me.DataSet1.lighttypes
+        Me.TypeDataGridViewTextBoxColumn.DisplayMember = "name"
         Me.TypeDataGridViewTextBoxColumn.HeaderText = "Flash Type"
         Me.TypeDataGridViewTextBoxColumn.Name = "TypeDataGridViewTextBoxColumn"
         Me.TypeDataGridViewTextBoxColumn.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.TypeDataGridViewTextBoxColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
-        Me.TypeDataGridViewTextBoxColumn.ValueMember = "lighttypes.value"
+        Me.TypeDataGridViewTextBoxColumn.ValueMember = "value"
         '
         'DataSet1
         '

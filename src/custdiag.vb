@@ -38,11 +38,41 @@ Public Class custdiag
         End With
     End Sub
 
+    ''' <summary>
+    ''' Mono's grid shows a combo cell's raw value and commits the text of the chosen item, which
+    ''' the numeric type column refuses. So a type's name is shown here, and the value of a type
+    ''' picked from the list is stored as it is picked.
+    ''' </summary>
+    Private Sub DataGridView1_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridView1.CellFormatting
+        If e.ColumnIndex = 0 AndAlso IsNumeric(e.Value) Then
+            Dim found() As DataRow = Me.DataSet1.lighttypes.Select("value = " & e.Value)
+            If found.Length > 0 Then
+                e.Value = found(0).Item("name")
+                e.FormattingApplied = True
+            End If
+        End If
+    End Sub
+
+    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
+        RemoveHandler CType(e.Control, ComboBox).SelectionChangeCommitted, AddressOf type_picked
+        AddHandler CType(e.Control, ComboBox).SelectionChangeCommitted, AddressOf type_picked
+    End Sub
+
+    Private Sub type_picked(ByVal sender As Object, ByVal e As System.EventArgs)
+        If DataGridView1.CurrentCell.ColumnIndex = 0 Then
+            DataGridView1.CurrentCell.Value = CType(sender, ComboBox).SelectedValue
+            DataGridView1.CancelEdit()
+        End If
+    End Sub
+
     Private Sub custdiag_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' While isloading is 1, the 99-step warning, the name_changed flag and the save prompt are
         ' suppressed. Setting SelectedIndex below raises SelectedIndexChanged, which loads slot 1.
         isloading = 1
+        ' Mono's grid raises no RowsAdded for bound rows, so the count also follows the list, after
+        ' the grid has taken each change.
+        AddHandler CustlightsBindingSource.ListChanged, AddressOf DataGridView1_RowsAdded
         load_light_types()
         lbox_pattern.SelectedIndex = 0
         name_changed = False
@@ -60,11 +90,13 @@ Public Class custdiag
             Try
                 ' ReadXml adds to existing rows, so the table is emptied first. If the read fails,
                 ' the table stays empty or partly filled.
+                DataGridView1.DataSource = Nothing
                 Me.DataSet1.custlights.Clear()
                 Me.DataSet1.custlights.ReadXml(OpenFileDialog1.FileName)
             Catch ex As Exception
                 MsgBox("error reading XML file: " & ex.Message)
             End Try
+            DataGridView1.DataSource = CustlightsBindingSource
 
 
         End If
@@ -95,6 +127,8 @@ Public Class custdiag
                 ' copy is inserted one place higher.
                 Dim q As DataRow = Me.DataSet1.Tables("custlights").NewRow
                 q.ItemArray() = valuetorem
+                ' Mono's grid keeps a current cell on the removed row and fails when it moves on.
+                DataGridView1.CurrentCell = Nothing
                 Me.DataSet1.Tables("custlights").Rows.RemoveAt(RowIndex)
                 Me.DataSet1.Tables("custlights").Rows.InsertAt(q, RowIndex - 1)
                 DataGridView1.Rows(RowIndex - 1).Selected = True
@@ -119,6 +153,8 @@ Public Class custdiag
             If RowIndex < DataGridView1.Rows.Count - 2 Then
                 Dim q As DataRow = Me.DataSet1.Tables("custlights").NewRow
                 q.ItemArray() = valuetorem
+                ' Mono's grid keeps a current cell on the removed row and fails when it moves on.
+                DataGridView1.CurrentCell = Nothing
                 Me.DataSet1.Tables("custlights").Rows.RemoveAt(RowIndex)
                 Me.DataSet1.Tables("custlights").Rows.InsertAt(q, RowIndex + 1)
                 DataGridView1.Rows(RowIndex + 1).Selected = True
@@ -138,7 +174,7 @@ Public Class custdiag
     End Sub
 
 
-    Private Sub DataGridView1_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
+    Private Sub DataGridView1_RowsAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.RowsAdded, DataGridView1.DataBindingComplete
         ' RowCount counts every grid row, including the blank new row when it is shown.
         txt_rowcount.Text = DataGridView1.RowCount
 
@@ -153,7 +189,7 @@ Public Class custdiag
     End Sub
 
     Private Sub preview_start()
-        DataGridView1.ClearSelection()
+        clear_selection()
         Try
             For Each row As DataGridViewRow In DataGridView1.Rows
                 If Not row.IsNewRow Then
@@ -298,6 +334,10 @@ Public Class custdiag
             ' This must run before the table is cleared and before selected_pattern changes, so a
             ' Yes answer saves the old slot's rows and name to the old slot's file.
             check_save_changes()
+            ' Mono's grid loses or adds step rows when the table is reloaded under it, so it is
+            ' unbound, with any half-added step dropped, until the slot has loaded.
+            DataGridView1.DataSource = Nothing
+            CustlightsBindingSource.CancelEdit()
             Me.DataSet1.custlights.Clear()
 
             If lbox_pattern.SelectedIndex = 0 Then
@@ -331,6 +371,7 @@ Public Class custdiag
         Catch ex As System.Exception
             MsgBox(ex.Message)
         End Try
+        DataGridView1.DataSource = CustlightsBindingSource
     End Sub
 
     Private Sub txt_cname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_cname.TextChanged
