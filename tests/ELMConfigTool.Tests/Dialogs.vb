@@ -1,7 +1,8 @@
 ''' <summary>
-''' Answers the modal windows that the program opens while a test runs. Each window's text (a
-''' message box's message, else its title) is kept, and the next answer closes it: a
-''' DialogResult, or an Action(Of Form) that works the window itself. With no answer left, OK.
+''' Answers the modal windows that the program opens while a test runs, the newest first. Each
+''' window's text (a message box's message, else its title) is kept, and the next answer closes
+''' it: a DialogResult, or an Action(Of Form) that works the window itself (run after this tick, so
+''' that windows it opens are answered too). With no answer left, OK.
 ''' </summary>
 Public Class Dialogs
     Implements IDisposable
@@ -21,15 +22,31 @@ Public Class Dialogs
     End Sub
 
     Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
-        For Each f As Form In Application.OpenForms
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             If f.Modal AndAlso f.Visible Then
                 Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Texts.Add(If(message Is Nothing, f.Text, CStr(message.GetValue(f))))
                 Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
-                If TypeOf answer Is DialogResult Then f.DialogResult = answer Else CType(answer, Action(Of Form))(f)
+                If TypeOf answer Is DialogResult Then
+                    f.DialogResult = answer
+                Else
+                    f.BeginInvoke(New MethodInvoker(Sub() Work(f, CType(answer, Action(Of Form)))))
+                End If
                 Return
             End If
         Next
+    End Sub
+
+    ''' <summary>A failure inside a window's work closes that window and is kept here.</summary>
+    Public Failure As Exception
+
+    Private Sub Work(window As Form, answer As Action(Of Form))
+        Try
+            answer(window)
+        Catch ex As Exception
+            Failure = ex
+            window.Close()
+        End Try
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
