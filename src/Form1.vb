@@ -1097,6 +1097,9 @@ Public Class Form1
                 MsgBox(ex.Message)
             End Try
         End If
+        ' The closed dialog still holds the last rows read, so the next open starts from a new one
+        ' that loads slot 1 from its file.
+        custdiag.Dispose()
     End Sub
 
     ''' <summary>

@@ -60,8 +60,13 @@ Public Class custdiag
 
     Private Sub type_picked(ByVal sender As Object, ByVal e As System.EventArgs)
         If DataGridView1.CurrentCell.ColumnIndex = 0 Then
-            DataGridView1.CurrentCell.Value = CType(sender, ComboBox).SelectedValue
+            Dim row As Integer = DataGridView1.CurrentCell.RowIndex
+            Dim picked As Object = CType(sender, ComboBox).SelectedValue
+            ' The edit is closed first, as closing it resets the cell. On the blank row Mono then
+            ' starts another blank step, which is dropped.
             DataGridView1.CancelEdit()
+            DataGridView1(0, row).Value = picked
+            CustlightsBindingSource.CancelEdit()
         End If
     End Sub
 
@@ -80,7 +85,10 @@ Public Class custdiag
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        DataGridView1.DataSource = Nothing
+        CustlightsBindingSource.CancelEdit()
         Me.DataSet1.custlights.Clear()
+        DataGridView1.DataSource = CustlightsBindingSource
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -91,6 +99,7 @@ Public Class custdiag
                 ' ReadXml adds to existing rows, so the table is emptied first. If the read fails,
                 ' the table stays empty or partly filled.
                 DataGridView1.DataSource = Nothing
+                CustlightsBindingSource.CancelEdit()
                 Me.DataSet1.custlights.Clear()
                 Me.DataSet1.custlights.ReadXml(OpenFileDialog1.FileName)
             Catch ex As Exception
@@ -174,7 +183,7 @@ Public Class custdiag
     End Sub
 
 
-    Private Sub DataGridView1_RowsAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.RowsAdded, DataGridView1.DataBindingComplete
+    Private Sub DataGridView1_RowsAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.RowsAdded, DataGridView1.DataSourceChanged
         ' RowCount counts every grid row, including the blank new row when it is shown.
         txt_rowcount.Text = DataGridView1.RowCount
 

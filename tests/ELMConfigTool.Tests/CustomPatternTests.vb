@@ -3,7 +3,7 @@ Public Class CustomPatternTests
 
     ''' <summary>Opens the dialog from the main window's button and works it with the given steps.</summary>
     Private Sub WithDialog(work As Action(Of ELMConfigTool.custdiag))
-        Dim form = Panel()
+        Dim form = If(Main().Panel2.Visible, Main(), Panel())
         Shown.Answer(New Action(Of Form)(Sub(f) work(CType(f, ELMConfigTool.custdiag))))
         form.Button3.PerformClick()
         If Shown.Failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Shown.Failure).Throw()
@@ -45,6 +45,10 @@ Public Class CustomPatternTests
         WithDialog(Sub(dialog)
                        dialog.txt_cname.Text = "Other"
                        dialog.Button1.PerformClick()
+                       dialog.Cancel_Button.PerformClick()
+                   End Sub)
+        WithDialog(Sub(dialog)
+                       Assert.That(Types(dialog), [Is].EqualTo({"Left On", "Rear On", "Rear On"}))
                        dialog.Cancel_Button.PerformClick()
                    End Sub)
         Assert.That(Steps("custlights.xml"), [Is].EqualTo({"1/500", "3/250", "3/1000"}))
@@ -97,6 +101,8 @@ Public Class CustomPatternTests
                            dialog.DataSet1.custlights.AddcustlightsRow(0, 0, "10")
                        Next
                        Assert.That(dialog.txt_rowcount.Text, [Is].EqualTo("102"))
+                       Pick(dialog, 101, "Right Off")
+                       Assert.That(dialog.DataSet1.custlights.Count, [Is].EqualTo(102))
                        dialog.Button1.PerformClick()
                        Assert.That(Types(dialog), [Is].Empty)
                        dialog.OK_Button.PerformClick()
