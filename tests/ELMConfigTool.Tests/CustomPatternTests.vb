@@ -111,6 +111,23 @@ Public Class CustomPatternTests
     End Sub
 
     <Test>
+    Public Sub ExportWritesTheStepsThatImportReadsBack()
+        WritePattern("custlights.xml", 1, 10, 13, 500)
+        File.Delete("ELM-CustLight.xml")
+        Dim press = Function(caption As String) New Action(Of Form)(Sub(files) files.Controls.OfType(Of Button)().First(Function(b) b.Text = caption).PerformClick())
+        WithDialog(Sub(dialog)
+                       Shown.Answer(press("Save"))
+                       dialog.Button3.PerformClick()
+                       dialog.Button1.PerformClick()
+                       Shown.Answer(press("Open"))
+                       dialog.Button2.PerformClick()
+                       Assert.That(Types(dialog), [Is].EqualTo({"Left On", "Rear Off"}))
+                       dialog.Cancel_Button.PerformClick()
+                   End Sub)
+        Assert.That(File.ReadAllText("ELM-CustLight.xml"), Does.Contain("<type>13</type>"))
+    End Sub
+
+    <Test>
     Public Sub PreviewLightsEachPictureByTypeAndStops()
         WritePattern("custlights.xml", 0, 10, 11, 10, 13, 10)
         WithDialog(Sub(dialog)
