@@ -23,7 +23,7 @@ Public Class Dialogs
 
     Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            If f.Modal AndAlso f.Visible Then
+            If f.Modal AndAlso f.Visible AndAlso f IsNot working Then
                 Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Texts.Add(If(message Is Nothing, f.Text, CStr(message.GetValue(f))))
                 Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
@@ -40,13 +40,18 @@ Public Class Dialogs
     ''' <summary>A failure inside a window's work closes that window and is kept here.</summary>
     Public Failure As Exception
 
+    ''' <summary>The window whose work is running, which no tick answers meanwhile.</summary>
+    Private working As Form
+
     Private Sub Work(window As Form, answer As Action(Of Form))
+        working = window
         Try
             answer(window)
         Catch ex As Exception
             Failure = ex
             window.Close()
         End Try
+        working = Nothing
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
