@@ -17,7 +17,13 @@ Public Class Form1
     Public custname(4) As String
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Process.Start("http://elm-support.example/ELM-support.php?v=" & elmVERSION)
+        Dim address As String = "http://elm-support.example/ELM-support.php?v=" & elmVERSION
+        Try
+            Process.Start(address)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono looks up xdg-open for an address but does not run it, so it is run by name.
+            Process.Start("xdg-open", address)
+        End Try
     End Sub
     ''' <summary>
     ''' readme.txt is looked up relative to the working directory. A missing file leaves the box
