@@ -70,6 +70,25 @@ Public Class custdiag
         End If
     End Sub
 
+    ''' <summary>
+    ''' A click into Mono's blank row starts two steps there, so this adds the one step first, the
+    ''' way slot loads do, and the grid's click lands on it. A click on a row header makes that
+    ''' step the current one, which X and the move buttons act on, as on Windows.
+    ''' </summary>
+    Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDown
+        Dim hit As DataGridView.HitTestInfo = DataGridView1.HitTest(e.X, e.Y)
+        If hit.RowIndex < 0 Then Exit Sub
+        If hit.Type = DataGridViewHitTestType.Cell And DataGridView1.Rows(hit.RowIndex).IsNewRow Then
+            DataGridView1.DataSource = Nothing
+            CustlightsBindingSource.CancelEdit()
+            Me.DataSet1.custlights.Rows.Add(Me.DataSet1.custlights.NewRow())
+            DataGridView1.DataSource = CustlightsBindingSource
+            DataGridView1.CurrentCell = DataGridView1(hit.ColumnIndex, hit.RowIndex)
+        ElseIf hit.Type = DataGridViewHitTestType.RowHeader And Not DataGridView1.Rows(hit.RowIndex).IsNewRow Then
+            DataGridView1.CurrentCell = DataGridView1(0, hit.RowIndex)
+        End If
+    End Sub
+
     Private Sub custdiag_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' While isloading is 1, the 99-step warning, the name_changed flag and the save prompt are
@@ -177,6 +196,8 @@ Public Class custdiag
         If DataGridView1.CurrentRow IsNot Nothing AndAlso Not DataGridView1.CurrentRow.IsNewRow Then
             Dim RowIndex As Integer = DataGridView1.CurrentRow.Index
             Dim valuetorem() As Object = Me.DataSet1.Tables("custlights").Rows(RowIndex).ItemArray()
+            ' Mono's grid keeps a current cell on the removed row and fails when it moves on.
+            DataGridView1.CurrentCell = Nothing
             Me.DataSet1.Tables("custlights").Rows.RemoveAt(RowIndex)
         End If
 

@@ -28,6 +28,16 @@ Public Class CustomPatternTests
         GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Clicks a grid cell as a user's mouse would; column -1 is the row's header.</summary>
+    Private Shared Sub Click(grid As DataGridView, column As Integer, row As Integer)
+        Dim place = grid.GetRowDisplayRectangle(row, False)
+        Dim x = If(column < 0, grid.RowHeadersWidth \ 2, grid.GetCellDisplayRectangle(column, row, False).X + 10)
+        Dim press As New MouseEventArgs(MouseButtons.Left, 1, x, place.Y + place.Height \ 2, 0)
+        For Each handler In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {press})
+        Next
+    End Sub
+
     <Test>
     Public Sub OpensOnSlotOneAndOkSavesItIntoElmIni()
         WritePattern("custlights.xml", 1, 500, 12, 250, 3, 1000)
@@ -108,6 +118,35 @@ Public Class CustomPatternTests
                        dialog.OK_Button.PerformClick()
                    End Sub)
         Assert.That(Shown.Texts.Where(Function(t) t.StartsWith("Warning - You Currently have over 99")).Count, [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub OneClickOnTheBlankRowAddsOneStep()
+        Directory.CreateDirectory(Elm)
+        WithDialog(Sub(dialog)
+                       Click(dialog.DataGridView1, 0, 0)
+                       Assert.That(Types(dialog), [Is].EqualTo({"All On"}))
+                       Pick(dialog, 0, "Left On")
+                       Click(dialog.DataGridView1, 0, 1)
+                       Pick(dialog, 1, "Rear Off")
+                       dialog.OK_Button.PerformClick()
+                   End Sub)
+        Assert.That(Steps("custlights.xml"), [Is].EqualTo({"1/100", "13/100"}))
+    End Sub
+
+    <Test>
+    Public Sub XDeletesTheStepPickedByItsHeaderOrTheLastStep()
+        WritePattern("custlights.xml", 1, 10, 2, 10, 3, 10)
+        WithDialog(Sub(dialog)
+                       Click(dialog.DataGridView1, -1, 1)
+                       dialog.Button6.PerformClick()
+                       Assert.That(Types(dialog), [Is].EqualTo({"Left On", "Rear On"}))
+                       Click(dialog.DataGridView1, 1, 1)
+                       dialog.Button6.PerformClick()
+                       Click(dialog.DataGridView1, 1, 0)
+                       Assert.That(Types(dialog), [Is].EqualTo({"Left On"}))
+                       dialog.Cancel_Button.PerformClick()
+                   End Sub)
     End Sub
 
     <Test>
