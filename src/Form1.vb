@@ -249,18 +249,18 @@ Public Class Form1
 
     ''' <summary>
     ''' Each INI value only moves a box off its default when it holds the non-default value. A
-    ''' missing or zero value leaves the default in place.
+    ''' missing value, or a zero but for autoenabled, leaves the default in place.
     ''' </summary>
     Private Sub loadsettings_ini()
         Dim path As String = txt_gtapath.Text & "\CLEO\ELM\"
         Dim config As Nini.Config.IConfig
         Dim val_tmp As Integer
         config = source.Configs("Settings")
-        val_tmp = config.Get("autoenabled")
-        If val_tmp = 1 Then cbox_autooff.SelectedIndex = 1
+        val_tmp = config.Get("autoenabled", "1")
+        If val_tmp = 0 Then cbox_autooff.SelectedIndex = 0
 
         val_tmp = config.Get("siren_on")
-        If val_tmp = 0 Then cbox_siren_activate.SelectedIndex = 0
+        If val_tmp = 1 Then cbox_siren_activate.SelectedIndex = 1
 
         val_tmp = config.Get("sirenmode")
         ' The stored flag is the inverse of the box index: sirenmode 0 selects index 1,

@@ -107,6 +107,8 @@ Public Class SettingsTests
         form.cbox_defmode.SelectedIndex = 3
         form.cbox_siren.SelectedIndex = 0
         form.hs_volume.Value = 75
+        form.cbox_autooff.SelectedIndex = 0
+        form.cbox_siren_activate.SelectedIndex = 1
         form.Button2.PerformClick()
 
         Assert.That(Shown.Texts, [Is].Empty)
@@ -125,6 +127,7 @@ Public Class SettingsTests
         Assert.That({form.cbox_key_main.SelectedValue, form.cbox_key_hot2.SelectedValue}, [Is].EqualTo({65, 90}))
         Assert.That({form.cbox_action_hot2.SelectedIndex, form.cbox_defmode.SelectedIndex, form.cbox_siren.SelectedIndex, form.hs_volume.Value},
                     [Is].EqualTo({12, 3, 0, 75}))
+        Assert.That({form.cbox_autooff.SelectedIndex, form.cbox_siren_activate.SelectedIndex}, [Is].EqualTo({0, 1}))
     End Sub
 
     <Test>
