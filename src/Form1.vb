@@ -514,7 +514,7 @@ Public Class Form1
                 ' The text is converted to a number for these comparisons, so the file must hold a
                 ' bare number once quotes are stripped. A code not listed here leaves index 0.
                 If strtemp = 11 Then cbox_defmode.SelectedIndex = 1
-                If strtemp = 2 Then cbox_defmode.SelectedIndex = 2
+                If strtemp = 1 Then cbox_defmode.SelectedIndex = 2
                 If strtemp = 30 Then cbox_defmode.SelectedIndex = 3
                 If strtemp = 31 Then cbox_defmode.SelectedIndex = 4
                 If strtemp = 4 Then cbox_defmode.SelectedIndex = 5
