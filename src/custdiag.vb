@@ -9,6 +9,8 @@ Public Class custdiag
     Private prev_running As Boolean = False
     Dim selected_pattern As Integer = 1
     Dim name_changed As Boolean = False
+    ' Removing or clearing steps leaves no change in the table that HasChanges would see.
+    Dim rows_removed As Boolean = False
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' OK always writes the current slot, even when nothing changed.
         save_current_pattern()
@@ -107,6 +109,7 @@ Public Class custdiag
         DataGridView1.DataSource = Nothing
         CustlightsBindingSource.CancelEdit()
         Me.DataSet1.custlights.Clear()
+        rows_removed = True
         DataGridView1.DataSource = CustlightsBindingSource
     End Sub
 
@@ -199,6 +202,7 @@ Public Class custdiag
             ' Mono's grid keeps a current cell on the removed row and fails when it moves on.
             DataGridView1.CurrentCell = Nothing
             Me.DataSet1.Tables("custlights").Rows.RemoveAt(RowIndex)
+            rows_removed = True
         End If
 
     End Sub
@@ -342,7 +346,7 @@ Public Class custdiag
     ''' </summary>
     Private Function check_save_changes() As Boolean
         If isloading = 0 Then
-            If Me.DataSet1.HasChanges() Or name_changed Then
+            If Me.DataSet1.HasChanges() Or name_changed Or rows_removed Then
 
                 Dim my_result As MsgBoxResult
                 my_result = MsgBox("Changes detected. Do you want to save the changes first?", MsgBoxStyle.YesNo, "Save Changes?")
@@ -398,6 +402,7 @@ Public Class custdiag
             Me.DataSet1.AcceptChanges()
             ' Setting txt_cname.Text above raises TextChanged, which sets this flag.
             name_changed = False
+            rows_removed = False
         Catch ex As System.Exception
             MsgBox(ex.Message)
         End Try

@@ -67,9 +67,13 @@ Public Class CustomPatternTests
 
     <Test>
     Public Sub SlotsLoadTheirFilesAndAskBeforeDroppingChanges()
+        WritePattern("custlights.xml", 1, 10, 3, 20)
         WritePattern("custlights2.xml", 2, 10, 11, 50)
         WriteIni("[Settings]", "[Keys]", "[CustomPat1]", "[CustomPat2]", "name = Two", "[CustomPat3]")
         WithDialog(Sub(dialog)
+                       dialog.DataGridView1.CurrentCell = dialog.DataGridView1(0, 0)
+                       dialog.Button6.PerformClick()
+                       Shown.Answer(DialogResult.Yes)
                        dialog.lbox_pattern.SelectedIndex = 1
                        Assert.That(Types(dialog), [Is].EqualTo({"Right On", "Left Off"}))
                        Assert.That(dialog.txt_cname.Text, [Is].EqualTo("Two"))
@@ -81,9 +85,13 @@ Public Class CustomPatternTests
                        dialog.txt_cname.Text = "Three"
                        Shown.Answer(DialogResult.No)
                        dialog.lbox_pattern.SelectedIndex = 0
+                       dialog.Button1.PerformClick()
+                       Shown.Answer(DialogResult.No)
+                       dialog.lbox_pattern.SelectedIndex = 1
                        dialog.Cancel_Button.PerformClick()
                    End Sub)
-        Assert.That(Shown.Texts.Where(Function(t) t.StartsWith("Changes detected")).Count, [Is].EqualTo(2))
+        Assert.That(Shown.Texts.Where(Function(t) t.StartsWith("Changes detected")).Count, [Is].EqualTo(4))
+        Assert.That(Steps("custlights.xml"), [Is].EqualTo({"3/20"}))
         Assert.That(Steps("custlights2.xml"), [Is].EqualTo({"11/50", "2/10"}))
         Assert.That(File.Exists(Path.Combine(Elm, "custlights3.xml")), [Is].False)
     End Sub
