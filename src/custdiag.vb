@@ -227,33 +227,38 @@ Public Class custdiag
         Try
             For Each row As DataGridViewRow In DataGridView1.Rows
                 If Not row.IsNewRow Then
-                    row.Selected = True
-                    DataGridView1.Update()
-                    ' This maps the stored type value back to its display name. If no lighttypes
-                    ' row matches, indexing (0) throws, and the catch below ends the preview.
-                    Dim radiostate As String = Me.DataSet1.lighttypes.Select("value = " & row.Cells(0).Value)(0).Item("name")
-                    Dim duration As Integer = row.Cells(1).Value
-                    If radiostate = "Left On" Then
-                        left_on()
-                    ElseIf radiostate = "Right On" Then
-                        right_on()
-                    ElseIf radiostate = "Rear On" Then
-                        rear_on()
-                    ElseIf radiostate = "Left Off" Then
-                        left_off()
-                    ElseIf radiostate = "Right Off" Then
-                        right_off()
-                    ElseIf radiostate = "Rear Off" Then
-                        rear_off()
-                    ElseIf radiostate = "All On" Then
-                        right_on()
-                        left_on()
-                        rear_on()
-                    ElseIf radiostate = "All Off" Then
-                        right_off()
-                        left_off()
-                        rear_off()
-                    End If
+                    Dim duration As Integer
+                    ' Controls may only be changed on the thread that created them, so each step is
+                    ' shown on the UI thread and only the pause runs here.
+                    Me.Invoke(New SetCallback(Sub()
+                        row.Selected = True
+                        DataGridView1.Update()
+                        ' This maps the stored type value back to its display name. If no lighttypes
+                        ' row matches, indexing (0) throws, and the catch below ends the preview.
+                        Dim radiostate As String = Me.DataSet1.lighttypes.Select("value = " & row.Cells(0).Value)(0).Item("name")
+                        duration = row.Cells(1).Value
+                        If radiostate = "Left On" Then
+                            left_on()
+                        ElseIf radiostate = "Right On" Then
+                            right_on()
+                        ElseIf radiostate = "Rear On" Then
+                            rear_on()
+                        ElseIf radiostate = "Left Off" Then
+                            left_off()
+                        ElseIf radiostate = "Right Off" Then
+                            right_off()
+                        ElseIf radiostate = "Rear Off" Then
+                            rear_off()
+                        ElseIf radiostate = "All On" Then
+                            right_on()
+                            left_on()
+                            rear_on()
+                        ElseIf radiostate = "All Off" Then
+                            right_off()
+                            left_off()
+                            rear_off()
+                        End If
+                    End Sub))
                     If duration > 0 Then System.Threading.Thread.Sleep(duration)
                     ' Cancellation is only checked after a step's pause, so stopping can take up
                     ' to one pause, at most 1000 ms from the listed choices.
@@ -286,6 +291,8 @@ Public Class custdiag
         If prev_running Then
             Button7.Text = ">"
             prev_running = False
+            ' The worker only stops after its current pause, and cannot be started again before.
+            Button7.Enabled = False
             BackgroundWorker1.CancelAsync()
         Else
             Button7.Text = "X"
@@ -327,6 +334,7 @@ Public Class custdiag
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         prev_running = False
         Button7.Text = ">"
+        Button7.Enabled = True
     End Sub
     ''' <summary>
     ''' Slot 1 is saved as custlights.xml with no number. Slots 2 and 3 add their number to the file

@@ -177,6 +177,8 @@ Public Class CustomPatternTests
     <Test>
     Public Sub PreviewLightsEachPictureByTypeAndStops()
         WritePattern("custlights.xml", 0, 10, 11, 10, 13, 10)
+        ' The preview's worker may change no control itself.
+        Control.CheckForIllegalCrossThreadCalls = True
         WithDialog(Sub(dialog)
                        Dim lit = Function(picture As Panel) CType(picture.BackgroundImage, Bitmap).GetPixel(0, 0).A > 0
                        dialog.Button7.PerformClick()
@@ -194,12 +196,17 @@ Public Class CustomPatternTests
                        dialog.Button7.PerformClick()
                        Threading.Thread.Sleep(200)
                        dialog.Button7.PerformClick()
+                       ' Start again while the stopped preview still finishes its pause.
+                       dialog.Button7.PerformClick()
                        until = Date.Now.AddSeconds(3)
                        While dialog.BackgroundWorker1.IsBusy AndAlso Date.Now < until
                            Application.DoEvents()
                        End While
                        Assert.That(dialog.BackgroundWorker1.IsBusy, [Is].False)
+                       Assert.That(dialog.Button7.Enabled, [Is].True)
                        dialog.Cancel_Button.PerformClick()
                    End Sub)
+        Control.CheckForIllegalCrossThreadCalls = False
+        Assert.That(Shown.Texts, [Is].EqualTo({"Custom Light Pattern"}))
     End Sub
 End Class
