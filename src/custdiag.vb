@@ -213,7 +213,7 @@ Public Class custdiag
         txt_rowcount.Text = DataGridView1.RowCount
 
         ' The warning appears once per dialog, because alreadywarned is never reset.
-        If alreadywarned = 0 And isloading = 0 And DataGridView1.RowCount > 99 Then
+        If alreadywarned = 0 And isloading = 0 And Me.DataSet1.custlights.Rows.Count > 99 Then
             MsgBox("Warning - You Currently have over 99 patterns - this may cause a crash at runtime!")
             alreadywarned = 1
         End If
