@@ -1022,7 +1022,7 @@ Public Class Form1
     ''' Applies the chosen area-flash preset, or asks for a custom colour, and copies the result
     ''' into the RGB fields that are saved.
     ''' </summary>
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbox_sflash_left.SelectedIndexChanged
+    Private Sub cbox_sflash_left_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbox_sflash_left.SelectedIndexChanged
         If (Not (cbox_sflash_right.SelectedIndex = 0)) And (Not (cbox_sflash_left.SelectedIndex = 0)) Then cbox_sflash_type.Enabled = True Else cbox_sflash_type.Enabled = False
         If set_loading = 0 Then
             If cbox_sflash_left.SelectedIndex = 1 Then ColorDialog1.Color = Color.Blue
