@@ -696,7 +696,7 @@ Public Class Form1
         source.Configs("Keys").Set("siren", cbox_key_activate.SelectedValue)
         source.Configs("Keys").Set("siren_tone", cbox_key_tone.SelectedValue)
         ' Custom pattern keys must be set before Save so they go out in the same write.
-        Call save_custpatini_1()
+        Call save_custpatterns_ini()
         source.Save()
 
     End Sub
@@ -705,26 +705,26 @@ Public Class Form1
     ''' its INI section. A missing file writes cuscount 0. When this finishes, custdiag's table
     ''' holds the last file that was read, not necessarily pattern 1.
     ''' </summary>
-    Private Sub save_custpatini_1()
+    Private Sub save_custpatterns_ini()
         Dim path = txt_gtapath.Text & "\CLEO\ELM\"
         If System.IO.File.Exists(path & "custlights.xml") Then
             custdiag.DataSet1.custlights.Clear()
             custdiag.DataSet1.custlights.ReadXml(path & "custlights.xml")
-            Call save_custpat_ini_2("1")
+            Call save_custpattern_ini("1")
         Else
             source.Configs("CustomPat1").Set("cuscount", 0)
         End If
         If System.IO.File.Exists(path & "custlights2.xml") Then
             custdiag.DataSet1.custlights.Clear()
             custdiag.DataSet1.custlights.ReadXml(path & "custlights2.xml")
-            Call save_custpat_ini_2("2")
+            Call save_custpattern_ini("2")
         Else
             source.Configs("CustomPat2").Set("cuscount", 0)
         End If
         If System.IO.File.Exists(path & "custlights3.xml") Then
             custdiag.DataSet1.custlights.Clear()
             custdiag.DataSet1.custlights.ReadXml(path & "custlights3.xml")
-            Call save_custpat_ini_2("3")
+            Call save_custpattern_ini("3")
         Else
             source.Configs("CustomPat3").Set("cuscount", 0)
         End If
@@ -740,7 +740,7 @@ Public Class Form1
     ''' give cuscount 3 with keys cusp0 to cusp2 and cusw0 to cusw2. Keys at or above the new count
     ''' from an earlier, longer pattern are not removed here.
     ''' </summary>
-    Private Sub save_custpat_ini_2(ByVal pattern As String)
+    Private Sub save_custpattern_ini(ByVal pattern As String)
         source.Configs("CustomPat" & pattern).Set("cuscount", custdiag.DataSet1.custlights.Rows.Count)
         Dim i As Integer = 0
         For Each row As DataRow In custdiag.DataSet1.custlights
