@@ -252,7 +252,6 @@ Public Class Form1
     ''' missing value, or a zero but for autoenabled, leaves the default in place.
     ''' </summary>
     Private Sub loadsettings_ini()
-        Dim path As String = txt_gtapath.Text & "\CLEO\ELM\"
         Dim config As Nini.Config.IConfig
         Dim val_tmp As Integer
         config = source.Configs("Settings")
@@ -666,8 +665,7 @@ Public Class Form1
         ' ind_disabled and autoenabled store the raw index, so 1 means the "Disabled" entry.
         source.Configs("Settings").Set("ind_disabled", cbox_ind_enabled.SelectedIndex)
         If cbox_aircraft_alarm.SelectedIndex = 0 Then source.Configs("Settings").Set("airalarm", 1) Else source.Configs("Settings").Set("airalarm", 0)
-        Dim tmp As Integer = translate_mode(cbox_defmode.SelectedIndex)
-        source.Configs("Settings").Set("default_mode", tmp)
+        source.Configs("Settings").Set("default_mode", translate_mode(cbox_defmode.SelectedIndex))
         source.Configs("Settings").Set("sflash-r-r", sflash_r_r)
         source.Configs("Settings").Set("sflash-r-g", sflash_r_g)
         source.Configs("Settings").Set("sflash-r-b", sflash_r_b)

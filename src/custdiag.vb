@@ -198,7 +198,6 @@ Public Class custdiag
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         If DataGridView1.CurrentRow IsNot Nothing AndAlso Not DataGridView1.CurrentRow.IsNewRow Then
             Dim RowIndex As Integer = DataGridView1.CurrentRow.Index
-            Dim valuetorem() As Object = Me.DataSet1.Tables("custlights").Rows(RowIndex).ItemArray()
             ' Mono's grid keeps a current cell on the removed row and fails when it moves on.
             DataGridView1.CurrentCell = Nothing
             Me.DataSet1.Tables("custlights").Rows.RemoveAt(RowIndex)
